@@ -2278,7 +2278,7 @@ Namespace ASP
             divdemmy = ctrl
             ctrl.ID = "divdemmy"
             ctrl.SetAttribute("class", "LGBorder")
-            ctrl.SetAttribute("style", "height: 27px; position: fixed;" & vbCrLf & "            bottom: -4px; left: 0px; box-sizing: border-box; width: 100%; padding: 10px;" & vbCrLf & "            margin-top: 12px; height: 45px; background-color: #f1f1f1; display: none; text-align: right;")
+            ctrl.SetAttribute("style", "position: fixed;" & vbCrLf & "            bottom: -4px; left: 0px; box-sizing: border-box; width: 100%; padding: 10px;" & vbCrLf & "            margin-top: 12px; height: 45px; background-color: #f1f1f1; display: none; text-align: right;")
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
             Dim buttonList As HtmlGenericControl = __BuildControlbtnDiv()
