@@ -31,7 +31,7 @@ start_database() {
 SELECT 'CREATE ROLE patientsearch LOGIN PASSWORD ''patientsearch''' WHERE NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = 'patientsearch')\gexec
 SELECT 'CREATE DATABASE patientsearch OWNER patientsearch' WHERE NOT EXISTS (SELECT 1 FROM pg_database WHERE datname = 'patientsearch')\gexec
 SQL
-    PGPASSWORD=patientsearch psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U patientsearch -d patientsearch -f db/schema.sql
+    PGOPTIONS="-c client_min_messages=warning" PGPASSWORD=patientsearch psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U patientsearch -d patientsearch -f db/schema.sql
 }
 
 start_site() {
