@@ -108,7 +108,7 @@ Public Class FrontDesk_PatientSearch
             grdPatients.Columns(9).Visible = True
             grdPatients.Columns(17).Visible = True
             grdPatients.Columns(21).Visible = True
-            grdPatients.Columns(24).Visible = True
+            grdPatients.Columns(25).Visible = True
 
             If Request("From") = "BLsearch" Then
                 btnViewColumn.Visible = False
@@ -586,9 +586,9 @@ Public Class FrontDesk_PatientSearch
                 grdPatients.Columns(21).Visible = False
             End If
             If Chkhospital.Checked = True Then
-                grdPatients.Columns(24).Visible = True
+                grdPatients.Columns(25).Visible = True
             Else
-                grdPatients.Columns(24).Visible = False
+                grdPatients.Columns(25).Visible = False
             End If
 
 
