@@ -15,10 +15,11 @@ Namespace Cylaza.Mediware.CAS.Core
             ScriptManager.RegisterClientScriptBlock(page, page.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & CStr(Rnd(1500)), script, True)
         End Sub
 
-        ''' <summary>Appends a line to the log file that the "LogFile" setting names.</summary>
+        ''' <summary>Appends a line to the log file that the "LogFile" setting names. The end of a response
+        ''' (Response.Redirect, Response.End) is no error and is not logged.</summary>
         Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, ByVal extra1 As String, ByVal extra2 As String)
-            Dim logPath As String = ConfigurationManager.AppSettings("LogFile")
-            If logPath.StartsWith("~") Then logPath = HostingEnvironment.MapPath(logPath)
+            If TypeOf ex Is Threading.ThreadAbortException Then Return
+            Dim logPath As String = HostingEnvironment.MapPath(ConfigurationManager.AppSettings("LogFile"))
             Directory.CreateDirectory(Path.GetDirectoryName(logPath))
             Dim line As String = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & message
             If ex IsNot Nothing Then line &= " | " & ex.ToString().Replace(Environment.NewLine, " ")
@@ -31,6 +32,10 @@ Namespace Cylaza.Mediware.CAS.Core
         Public Sub CheckSession()
             Dim context As HttpContext = HttpContext.Current
             If context.Session("HoCode") Is Nothing OrElse context.Session("UserCode") Is Nothing OrElse context.Session("UserName") Is Nothing Then
+                ' Mono now and then loses Response.End's ThreadAbortException in the caller's Catch block; the form's Load
+                ' comes after the page's and before any postback event, so ending there again keeps the page from going on.
+                Dim page As Page = TryCast(context.Handler, Page)
+                If page IsNot Nothing AndAlso page.Form IsNot Nothing Then AddHandler page.Form.Load, Sub(sender, e) context.Response.End()
                 context.Response.Redirect("~/SignIn.aspx?ReturnUrl=" & HttpUtility.UrlEncode(context.Request.RawUrl), True)
             End If
         End Sub
