@@ -24,8 +24,11 @@ install_packages() {
 start_database() {
     local version
     version=$(pg_lsclusters -h | awk 'NR==1 {print $1}')
-    [ -n "$version" ] || { pg_createcluster --start 15 main; version=15; }
-    pg_ctlcluster "$version" main start 2>/dev/null || true
+    [ -n "$version" ] || { pg_createcluster 15 main; version=15; }
+    if ! pg_lsclusters -h | awk '$4 == "online"' | grep -q .; then
+        pg_ctlcluster "$version" main start
+        started_database=$version
+    fi
     for _ in $(seq 30); do su postgres -c "psql -qAtc 'select 1'" >/dev/null 2>&1 && break; sleep 1; done
     su postgres -c "psql -qAt" <<'SQL'
 SELECT 'CREATE ROLE patientsearch LOGIN PASSWORD ''patientsearch''' WHERE NOT EXISTS (SELECT 1 FROM pg_roles WHERE rolname = 'patientsearch')\gexec
@@ -41,7 +44,7 @@ start_site() {
     echo $! > .run/fastcgi.pid
     nginx -p "$repo/" -c deploy/nginx.conf
     for _ in $(seq 60); do
-        curl -s -o /dev/null http://127.0.0.1:8080/SignIn.aspx && return 0
+        curl -sf -o /dev/null http://127.0.0.1:8080/SignIn.aspx && return 0
         sleep 1
     done
     echo "the site did not answer; see .run/fastcgi.log" >&2
@@ -55,16 +58,22 @@ stop_site() {
     sleep 1
 }
 
+stop_all() {
+    stop_site
+    [ -z "$started_database" ] || pg_ctlcluster "$started_database" main stop
+}
+
+started_database=
 install_packages
 dotnet build src/App.vbproj -nologo -v q
 start_database
 start_site
 case "${1:-}" in
     test)
-        trap stop_site EXIT
+        trap stop_all EXIT
         dotnet test tests/Tests.vbproj -nologo ;;
     start)
-        trap stop_site EXIT INT TERM
+        trap stop_all EXIT INT TERM
         echo "Serving http://127.0.0.1:8080/OP/PatientSearch.aspx (Ctrl+C stops it)"
         wait ;;
     *) echo "usage: scripts/site.sh test|start" >&2; exit 2 ;;
