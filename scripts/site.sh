@@ -5,7 +5,6 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 repo=$(pwd)
-export MONO_IOMAP=all
 
 install_packages() {
     local missing=()
