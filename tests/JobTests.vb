@@ -1,4 +1,5 @@
 Imports System.Net.Http
+Imports System.Text.RegularExpressions
 Imports Xunit
 
 ''' <summary>One test a job of the page, driven over HTTP as a browser drives it.</summary>
@@ -98,24 +99,30 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Export_IsAnAttachmentHoldingTheRowsWithoutTheButtonColumns()
+    Public Sub Export_EveryDownloadIsAnAttachmentHoldingTheRowsWithoutTheButtonColumns_AndNothingAfter()
         Dim token As String = Db.Token()
         Dim number As String = Db.AddPatient(token)
         Dim page As PageClient = PageClient.SignedIn()
         page.Search("txtPatientName", token)
+        Dim searched As String = page.Html
 
-        page.PostBack("btnExportExcel")
+        For i As Integer = 1 To 10
+            page.Html = searched
+            page.PostBack("btnExportExcel")
 
-        Assert.Equal("attachment", page.Response.Content.Headers.ContentDisposition.DispositionType)
-        Assert.Equal("PatientSearchResult.xls", page.Response.Content.Headers.ContentDisposition.FileName)
-        Assert.Equal({number}, page.PatientNumbers().ToArray())
-        Dim headers = page.Headers()
-        Assert.Contains("Patient ID", headers)
-        Assert.Contains("Concent Form", headers)
-        For Each hidden In {"Edit", "Message", "PatientRecord", "Print"}
-            Assert.DoesNotContain(hidden, headers)
+            Assert.Equal("attachment", page.Response.Content.Headers.ContentDisposition.DispositionType)
+            Assert.Equal("PatientSearchResult.xls", page.Response.Content.Headers.ContentDisposition.FileName)
+            Assert.Equal({number}, page.PatientNumbers().ToArray())
+            Dim headers = page.Headers()
+            Assert.Contains("Patient ID", headers)
+            Assert.Contains("Concent Form", headers)
+            For Each hidden In {"Edit", "Message", "PatientRecord", "Print"}
+                Assert.DoesNotContain(hidden, headers)
+            Next
+            Assert.DoesNotContain("<form", page.Html)
+            Assert.DoesNotContain("__VIEWSTATE", page.Html)
+            Assert.Single(Regex.Matches(page.Html, "<table\b"))
         Next
-        Assert.DoesNotContain("<form", page.Html)
     End Sub
 
 End Class

@@ -16,9 +16,15 @@ Namespace Cylaza.Mediware.CAS.Core
         End Sub
 
         ''' <summary>Appends a line to the log file that the "LogFile" setting names. The end of a response
-        ''' (Response.Redirect, Response.End) is no error and is not logged.</summary>
+        ''' (Response.Redirect, Response.End) is no error and is not logged. Mono now and then loses that end
+        ''' once the page's Catch has caught it, so the page ends the response again before it renders.</summary>
         Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, ByVal extra1 As String, ByVal extra2 As String)
-            If TypeOf ex Is Threading.ThreadAbortException Then Return
+            If TypeOf ex Is Threading.ThreadAbortException Then
+                Dim context As HttpContext = HttpContext.Current
+                Dim page As Page = TryCast(context.Handler, Page)
+                If page IsNot Nothing Then AddHandler page.PreRenderComplete, Sub(sender, e) context.Response.End()
+                Return
+            End If
             Dim logPath As String = HostingEnvironment.MapPath(ConfigurationManager.AppSettings("LogFile"))
             Directory.CreateDirectory(Path.GetDirectoryName(logPath))
             Dim line As String = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & message
