@@ -4,6 +4,11 @@ Imports Xunit
 
 ''' <summary>One test a job of the page, driven over HTTP as a browser drives it.</summary>
 Public Class JobTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Db.RemoveInserted()
+    End Sub
 
     <Fact>
     Public Sub Open_SendsToSignIn_ThenShowsTheFiveListsFromTheDatabase()

@@ -3,6 +3,11 @@ Imports Xunit
 
 ''' <summary>The rules, branches and error paths that the search rests on.</summary>
 Public Class SearchRuleTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Db.RemoveInserted()
+    End Sub
 
     <Fact>
     Public Sub Search_WithoutCriteria_WarnsAndShowsNoGrid()

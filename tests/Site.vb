@@ -5,6 +5,10 @@ Imports System.Text.RegularExpressions
 Imports System.Web
 Imports System.Xml.Linq
 Imports Npgsql
+Imports Xunit
+
+' The tests share one list of the rows they put in, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>Where the running site and its database are: PATIENTSEARCH_URL, else this machine's port 8080;
 ''' PATIENTSEARCH_DB, else the site's own connection string in src/Web.config.</summary>
@@ -32,10 +36,12 @@ Public Module Settings
 
 End Module
 
-''' <summary>The test data, put in through the site's database; every test names its own rows with a fresh token.</summary>
+''' <summary>The test data, put in through the site's database; every test names its own rows with a fresh token,
+''' and its class removes them afterwards (RemoveInserted).</summary>
 Public Module Db
 
     Private ReadOnly random As New Random()
+    Private ReadOnly inserted As New Stack(Of KeyValuePair(Of String, Object()))
 
     ''' <summary>A fresh upper-case token for the names and codes of one test's rows.</summary>
     Public Function Token() As String
@@ -60,6 +66,26 @@ Public Module Db
             cmd.Connection = conn
             conn.Open()
             cmd.ExecuteNonQuery()
+        End Using
+        inserted.Push(New KeyValuePair(Of String, Object())(table, columnsAndValues))
+    End Sub
+
+    ''' <summary>Deletes the rows that Insert put in, newest first.</summary>
+    Public Sub RemoveInserted()
+        Using conn As New NpgsqlConnection(Settings.ConnectionString)
+            conn.Open()
+            Do While inserted.Count > 0
+                Dim row As KeyValuePair(Of String, Object()) = inserted.Pop()
+                Using cmd As New NpgsqlCommand("", conn)
+                    Dim conditions As New List(Of String)
+                    For i As Integer = 0 To row.Value.Length - 1 Step 2
+                        conditions.Add(CStr(row.Value(i)) & " = @p" & i)
+                        cmd.Parameters.AddWithValue("p" & i, row.Value(i + 1))
+                    Next
+                    cmd.CommandText = "DELETE FROM " & row.Key & " WHERE " & String.Join(" AND ", conditions)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Loop
         End Using
     End Sub
 
