@@ -358,12 +358,12 @@ Public Class FrontDesk_PatientSearch
         cmbReligion.SelectedIndex = 0
         txtRelative.Value = ""
         If Request("from") = "registration" Then
+            txtRegdate.Value = Date.Now.ToString("dd/MM/yyyy")
+            txtRegTodate.Value = Date.Now.ToString("dd/MM/yyyy")
         Else
             txtRegdate.Value = ""
             txtRegTodate.Value = ""
         End If
-        txtRegdate.Value = Date.Now.ToString("dd/MM/yyyy")
-        txtRegTodate.Value = Date.Now.ToString("dd/MM/yyyy")
 
         txtPatientID.Focus()
         RunScript(" $('#DivPatInfo').fadeOut(1000);")

@@ -67,7 +67,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Clear_EmptiesTheFieldsAndGrid_AndSetsTheDatesToToday()
+    Public Sub Clear_EmptiesTheFieldsDatesAndGrid_AndFromRegistrationSetsTheDatesToToday()
         Dim token As String = Db.Token()
         Db.AddPatient(token, "ptc_sex", "F", "sa_code", "1")
         Dim page As PageClient = PageClient.SignedIn()
@@ -76,13 +76,18 @@ Public Class JobTests
 
         page.PostBack("btnClear")
 
-        Dim today As String = Date.Now.ToString("dd/MM/yyyy")
         Assert.Equal("", page.Field("txtPatientName"))
         Assert.Equal("", page.Field("txtSearchGender"))
         Assert.Equal("Select a Salutation", page.Field("cmbSalutation"))
-        Assert.Equal(today, page.Field("txtRegdate"))
-        Assert.Equal(today, page.Field("txtRegTodate"))
+        Assert.Equal("", page.Field("txtRegdate"))
+        Assert.Equal("", page.Field("txtRegTodate"))
         Assert.Empty(page.PatientNumbers())
+
+        Dim registration As PageClient = PageClient.SignedIn("?from=registration&HoCode=01")
+        registration.PostBack("btnClear", "txtRegdate", "01/01/2000", "txtRegTodate", "")
+        Dim today As String = Date.Now.ToString("dd/MM/yyyy")
+        Assert.Equal(today, registration.Field("txtRegdate"))
+        Assert.Equal(today, registration.Field("txtRegTodate"))
     End Sub
 
     <Fact>
