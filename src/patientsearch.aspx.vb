@@ -320,6 +320,7 @@ Public Class FrontDesk_PatientSearch
 
         Catch ex As Exception
             _grenscript.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _grenscript.RunScript(Me, "ShowError('Error','Failed to search patients.');", False)
         Finally
             If dt IsNot Nothing Then
                 dt.Dispose()

@@ -25,6 +25,16 @@ Public Class SearchRuleTests
         Assert.Empty(page.PatientNumbers())
     End Sub
 
+    <Fact>
+    Public Sub Search_ThatTheDatabaseRejects_SaysTheSearchFailed()
+        Dim token As String = Db.Token()
+        Db.AddPatient(token)
+        Dim page As PageClient = PageClient.SignedIn()
+        page.Search("txtPatientName", token, "txtRegdate", "31/02/2020")
+        Assert.Contains("ShowError('Error','Failed to search patients.');", page.Html)
+        Assert.Empty(page.PatientNumbers())
+    End Sub
+
     <Theory>
     <InlineData("txtPhone", "ptc_lophone", "5550199", "0199")>
     <InlineData("txtAddress", "ptc_pradd3", "Elm Road", "elm r")>
