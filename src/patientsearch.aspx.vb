@@ -75,7 +75,7 @@ Public Class FrontDesk_PatientSearch
     Protected WithEvents divdemmy As System.Web.UI.HtmlControls.HtmlGenericControl
     Protected WithEvents frmPatientSearch As System.Web.UI.HtmlControls.HtmlForm
 
-    Dim _grenscript As New GenFunction
+    Dim _genFunction As New GenFunction
 
     Protected Sub btnPatientSearch_Click(sender As Object, e As EventArgs) Handles btnPatientSearch.Click
         Try
@@ -119,7 +119,7 @@ Public Class FrontDesk_PatientSearch
             End If
 
         Catch ex As Exception
-            _grenscript.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFunction.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
@@ -225,7 +225,7 @@ Public Class FrontDesk_PatientSearch
             If criteria.Trim.Length = 0 Then
                 btnDiv.Visible = False
                 txtPatientID.Focus()
-                _grenscript.RunScript(Me, "ShowError('Warning','Please enter at least one criteria ');", False)
+                _genFunction.RunScript(Me, "ShowError('Warning','Please enter at least one criteria ');", False)
                 grdPatients.DataSource = Nothing
                 grdPatients.DataBind()
                 grddummypsearch.DataSource = Nothing
@@ -243,10 +243,10 @@ Public Class FrontDesk_PatientSearch
                 grddummypsearch.DataSource = Nothing
                 grddummypsearch.DataBind()
                 btnDiv.Visible = False
-                _grenscript.RunScript(Me, "$('#PatientSearch').show();$('#ColumnDiv').hide();", True)
-                _grenscript.RunScript(Me, "$('#SearchListDiv').hide();$('#btnClear').removeAttr('disabled');", True)
-                _grenscript.RunScript(Me, "ShowError('Warning','No patient found in given criteria');", False)
-                _grenscript.RunScript(Me, "checkselect();", True)
+                _genFunction.RunScript(Me, "$('#PatientSearch').show();$('#ColumnDiv').hide();", True)
+                _genFunction.RunScript(Me, "$('#SearchListDiv').hide();$('#btnClear').removeAttr('disabled');", True)
+                _genFunction.RunScript(Me, "ShowError('Warning','No patient found in given criteria');", False)
+                _genFunction.RunScript(Me, "checkselect();", True)
                 Exit Sub
 
             End If
@@ -259,10 +259,10 @@ Public Class FrontDesk_PatientSearch
                 grddummypsearch.DataSource = Nothing
                 grddummypsearch.DataBind()
                 btnDiv.Visible = False
-                _grenscript.RunScript(Me, "$('#PatientSearch').show();$('#ColumnDiv').hide();", True)
-                _grenscript.RunScript(Me, "$('#SearchListDiv').hide();$('#btnClear').removeAttr('disabled');", True)
-                _grenscript.RunScript(Me, "ShowError('Warning','No patient found in given criteria');", False)
-                _grenscript.RunScript(Me, "checkselect();", True)
+                _genFunction.RunScript(Me, "$('#PatientSearch').show();$('#ColumnDiv').hide();", True)
+                _genFunction.RunScript(Me, "$('#SearchListDiv').hide();$('#btnClear').removeAttr('disabled');", True)
+                _genFunction.RunScript(Me, "ShowError('Warning','No patient found in given criteria');", False)
+                _genFunction.RunScript(Me, "checkselect();", True)
 
             Else
                 If hdnfrom.Value = "chartissue" Then
@@ -310,17 +310,17 @@ Public Class FrontDesk_PatientSearch
                 grddummypsearch.DataBind()
                 btnDiv.Visible = True
 
-                _grenscript.RunScript(Me, "$('#PatientSearch').hide();$('#divdemmy').show(); $('#imgViewSearch').show();", True)
+                _genFunction.RunScript(Me, "$('#PatientSearch').hide();$('#divdemmy').show(); $('#imgViewSearch').show();", True)
 
-                _grenscript.RunScript(Me, "$('#SearchListDiv').show(); $('#btnClear').attr('disabled',true);", True)
+                _genFunction.RunScript(Me, "$('#SearchListDiv').show(); $('#btnClear').attr('disabled',true);", True)
 
 
             End If
 
 
         Catch ex As Exception
-            _grenscript.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
-            _grenscript.RunScript(Me, "ShowError('Error','Failed to search patients.');", False)
+            _genFunction.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFunction.RunScript(Me, "ShowError('Error','Failed to search patients.');", False)
         Finally
             If dt IsNot Nothing Then
                 dt.Dispose()
@@ -375,10 +375,10 @@ Public Class FrontDesk_PatientSearch
 
         Try
 
-            _grenscript.CheckSession()
+            _genFunction.CheckSession()
 
             If Not IsPostBack Then
-                _grenscript.RunScript(Me, "$('#imgViewSearch').hide();", True)
+                _genFunction.RunScript(Me, "$('#imgViewSearch').hide();", True)
                 Dim salBLL As New SalutationBLL
                 Dim dtSalutations As DataTable
                 Dim emr As New SettingsBLL
@@ -472,7 +472,7 @@ Public Class FrontDesk_PatientSearch
             End If
 
         Catch ex As Exception
-            _grenscript.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFunction.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
