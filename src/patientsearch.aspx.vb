@@ -140,22 +140,18 @@ Public Class FrontDesk_PatientSearch
 
     Private Sub SearchPatient()
         Dim ptbll As New PatientBLL
-        Dim obll As New OPAdvanceBLL
-        Dim c As New PatientBLL
         Dim emr As New SettingsBLL
 
         Dim hspsettingsdto As New HospitalSettingsDto
         Dim criteria As String = ""
         Dim dt As New DataTable
-        Dim fn As New GenFunction
 
         Try
 
 
             hspsettingsdto = emr.GetHospitalSettings
             If txtPatientID.Value.Trim.Length > 0 Then
-                Dim patBLL As PatientBLL = New PatientBLL
-                txtPatientID.Value = c.PatientNumberConvert(txtPatientID.Value.Trim)
+                txtPatientID.Value = ptbll.PatientNumberConvert(txtPatientID.Value.Trim)
                 RunScript("$('#txtPatientID').val('" & HttpUtility.JavaScriptStringEncode(txtPatientID.Value) & "')")
                 criteria = " A.PT_NO= '" & txtPatientID.Value.Trim.Replace("'", "''") & "' AND "
 
@@ -388,7 +384,6 @@ Public Class FrontDesk_PatientSearch
                 Dim dtReligions As DataTable
 
                 Dim objbll As New PatientHistoryBLL
-                Dim cmbItem As ListItem = New ListItem("", "")
                 dtSalutations = salBLL.RetrieveAsDt()
                 cmbSalutation.DataSource = dtSalutations
                 cmbSalutation.DataTextField = "SaAlias"
